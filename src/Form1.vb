@@ -55,6 +55,12 @@ Public Class Form1
     End Sub
 
     Private Sub BtShowResa_Click(sender As Object, e As EventArgs) Handles BtShowResa.Click
+        ' Same rule as Récupération: Form2 takes the three boxes only when all are filled.
+        If txtURL.Text <> "" And txtID.Text <> "" And txtToken.Text <> "" Then
+            Form2.URL_ZC = txtURL.Text
+            Form2.RestId = txtID.Text
+            Form2.Token = txtToken.Text
+        End If
         Form2.Show()
     End Sub
 

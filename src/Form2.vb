@@ -28,9 +28,9 @@ Public Class Form2
         clientx.Timeout = -1
         Dim requestx = New RestRequest()
         requestx.AddHeader("Content-Type", "application/json")
-        requestx.AddHeader("auth-token", "YOUR_AUTH_TOKEN")
-        requestx.AddHeader("restaurantId", "YOUR_RESTAURANT_ID")
-        requestx.AddHeader("PublisherName", "YOUR_PUBLISHER_NAME")
+        requestx.AddHeader("auth-token", Token)
+        requestx.AddHeader("restaurantId", RestId)
+        requestx.AddHeader("PublisherName", PublisherName)
         ' PublisherModelId carries the Id Résa field.
         requestx.AddHeader("PublisherModelId", TBIdResa.Text)
 
@@ -53,7 +53,7 @@ Public Class Form2
             Dim bodyx = New With {.comment = TBComm.Text, .country = TBPays.Text, .day = TBDate.Text, .nb_guests = TBCvt.Text, .email = TBMail.Text, .firstname = TBPrenom.Text, .lastname = TBNom.Text, .phone_number = TBTel.Text, .time = TBHeure.Text, .status = statZ}
             requestx.AddJsonBody(bodyx)
             requestx.Method = Method.POST
-            clientx.BaseUrl = New Uri("https://preapi.zenchef.io/api/v1/bookings/?force=1")
+            clientx.BaseUrl = New Uri(URL_ZC & "/api/v1/bookings/?force=1")
         End If
 
         ' Method and address are logged before Execute, so each log entry reads method, address,
@@ -79,9 +79,9 @@ Public Class Form2
         clientx.Timeout = -1
         Dim requestx = New RestRequest()
         requestx.AddHeader("Content-Type", "application/json")
-        requestx.AddHeader("auth-token", "YOUR_AUTH_TOKEN")
-        requestx.AddHeader("restaurantId", "YOUR_RESTAURANT_ID")
-        requestx.AddHeader("PublisherName", "YOUR_PUBLISHER_NAME")
+        requestx.AddHeader("auth-token", Token)
+        requestx.AddHeader("restaurantId", RestId)
+        requestx.AddHeader("PublisherName", PublisherName)
         requestx.AddHeader("PublisherModelId", TBIdResa.Text)
 
         Dim statZ As String = ""
@@ -96,13 +96,13 @@ Public Class Form2
         ' The box is modal, so the request waits until it is closed.
         MessageBox.Show($"statut = {statZ}")
         ' With no status chosen, a request is built only when the Table box is checked, and it
-        ' goes to changeTable.
+        ' sends the Table box's value to changeTable.
         If statZ = "" Then
             If CBTable.Checked Then
-                Dim bodyx = New With {.status = statZ}
+                Dim bodyx = New With {.table = TBTable.Text}
                 requestx.AddJsonBody(bodyx)
                 requestx.Method = Method.PATCH
-                clientx.BaseUrl = New Uri($"https://preapi.zenchef.io/api/v1/bookings/{TBIdZC.Text}/changeTable")
+                clientx.BaseUrl = New Uri($"{URL_ZC}/api/v1/bookings/{TBIdZC.Text}/changeTable")
             End If
         Else
             ' Both branches send the same status-only body to changeStatus. Only the status value
@@ -112,12 +112,12 @@ Public Class Form2
                     Dim bodyx = New With {.status = statZ}
                     requestx.AddJsonBody(bodyx)
                     requestx.Method = Method.PATCH
-                    clientx.BaseUrl = New Uri($"https://preapi.zenchef.io/api/v1/bookings/{TBIdZC.Text}/changeStatus")
+                    clientx.BaseUrl = New Uri($"{URL_ZC}/api/v1/bookings/{TBIdZC.Text}/changeStatus")
                 Case "canceled"
                     Dim bodyx = New With {.status = statZ}
                     requestx.AddJsonBody(bodyx)
                     requestx.Method = Method.PATCH
-                    clientx.BaseUrl = New Uri($"https://preapi.zenchef.io/api/v1/bookings/{TBIdZC.Text}/changeStatus")
+                    clientx.BaseUrl = New Uri($"{URL_ZC}/api/v1/bookings/{TBIdZC.Text}/changeStatus")
                 Case Else
 
             End Select
@@ -135,9 +135,9 @@ Public Class Form2
         clientx.Timeout = -1
         Dim requestx = New RestRequest()
         requestx.AddHeader("Content-Type", "application/json")
-        requestx.AddHeader("auth-token", "YOUR_AUTH_TOKEN")
-        requestx.AddHeader("restaurantId", "YOUR_RESTAURANT_ID")
-        requestx.AddHeader("PublisherName", "YOUR_PUBLISHER_NAME")
+        requestx.AddHeader("auth-token", Token)
+        requestx.AddHeader("restaurantId", RestId)
+        requestx.AddHeader("PublisherName", PublisherName)
         requestx.AddHeader("PublisherModelId", TBIdResa.Text)
 
         Dim statZ As String = ""
@@ -156,12 +156,12 @@ Public Class Form2
                 Dim bodyx = New With {.comment = TBComm.Text, .country = TBPays.Text, .day = TBDate.Text, .nb_guests = TBCvt.Text, .email = TBMail.Text, .firstname = TBPrenom.Text, .lastname = TBNom.Text, .phone_number = TBTel.Text, .time = TBHeure.Text, .status = statZ}
                 requestx.AddJsonBody(bodyx)
                 requestx.Method = Method.PUT
-                clientx.BaseUrl = New Uri($"https://preapi.zenchef.io/api/v1/bookings/{TBIdZC.Text}?force=1")
+                clientx.BaseUrl = New Uri($"{URL_ZC}/api/v1/bookings/{TBIdZC.Text}?force=1")
             Case "canceled"
                 Dim bodyx = New With {.status = statZ}
                 requestx.AddJsonBody(bodyx)
                 requestx.Method = Method.PUT
-                clientx.BaseUrl = New Uri($"https://preapi.zenchef.io/api/v1/bookings/{TBIdZC.Text}/changeStatus")
+                clientx.BaseUrl = New Uri($"{URL_ZC}/api/v1/bookings/{TBIdZC.Text}/changeStatus")
             Case Else
 
         End Select
