@@ -47,13 +47,15 @@ Public Class Form2Tests
             form2.RBStatutC.Checked = True
             form2.BtPut.PerformClick()
             Assert.Contains($"PUT{vbCrLf}{api.Url}/api/v1/bookings/{id}?force=1", form2.TBReponse.Text)
-            Assert.Equal({"Diable", "confirmed"}, {CStr(api.Stored().Single()("lastname")), CStr(api.Stored().Single()("status"))})
+            Dim stored = api.Stored().Single()
+            Assert.Equal({"Diable", "confirmed"}, {CStr(stored("lastname")), CStr(stored("status"))})
 
             form2.TBNom.Text = "Ignored"
             form2.RbStatutA.Checked = True
             form2.BtPut.PerformClick()
             Assert.Contains($"PUT{vbCrLf}{api.Url}/api/v1/bookings/{id}/changeStatus", form2.TBReponse.Text)
-            Assert.Equal({"Diable", "canceled"}, {CStr(api.Stored().Single()("lastname")), CStr(api.Stored().Single()("status"))})
+            Dim storedAfter = api.Stored().Single()
+            Assert.Equal({"Diable", "canceled"}, {CStr(storedAfter("lastname")), CStr(storedAfter("status"))})
         End Using
     End Sub
 
