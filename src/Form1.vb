@@ -50,6 +50,7 @@ Public Class Form1
         Dim objReader As New System.IO.StreamReader(Webresponse.GetResponseStream())
         Dim str As String
         str = objReader.ReadToEnd()
+        Webresponse.Close()
         TextBox1.Text = str
 
     End Sub
@@ -68,6 +69,6 @@ Public Class Form1
         Dim Jsonstring As String = (TextBox1.Text)
         ' This parses whatever the box holds now, including manual edits.
         Dim objStock As Module1.Example = JsonConvert.DeserializeObject(Of Module1.Example)(Jsonstring)
-        DataGridView1.DataSource = objStock.Data
+        DataGridView1.DataSource = objStock?.Data
     End Sub
 End Class

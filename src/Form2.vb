@@ -45,8 +45,8 @@ Public Class Form2
             statZ = "canceled"
         End If
 
-        ' The create body is built only when Id ZC is empty. Load pre-fills Id ZC, so it has to be
-        ' cleared before POST creates a booking.
+        ' The create body is built only when Id ZC is empty, else nothing is sent. Load pre-fills
+        ' Id ZC, so it has to be cleared before POST creates a booking.
         If TBIdZC.Text = "" Then
             ' Property names become the JSON keys. Guest count stays text, so "2" is sent as a
             ' JSON string, not a number.
@@ -56,6 +56,7 @@ Public Class Form2
             clientx.BaseUrl = New Uri(URL_ZC & "/api/v1/bookings/?force=1")
         End If
 
+        If clientx.BaseUrl Is Nothing Then Exit Sub
         ' Method and address are logged before Execute, so each log entry reads method, address,
         ' then response content.
         TBReponse.Text += requestx.Method.ToString & vbCrLf
@@ -96,7 +97,7 @@ Public Class Form2
         ' The box is modal, so the request waits until it is closed.
         MessageBox.Show($"statut = {statZ}")
         ' With no status chosen, a request is built only when the Table box is checked, and it
-        ' sends the Table box's value to changeTable.
+        ' sends the Table box's value to changeTable; else nothing is sent.
         If statZ = "" Then
             If CBTable.Checked Then
                 Dim bodyx = New With {.table = TBTable.Text}
@@ -123,6 +124,7 @@ Public Class Form2
             End Select
         End If
 
+        If clientx.BaseUrl Is Nothing Then Exit Sub
         TBReponse.Text += requestx.Method.ToString & vbCrLf
         TBReponse.Text += clientx.BaseUrl.ToString & vbCrLf
         Dim responsex As IRestResponse = clientx.Execute(requestx)
@@ -150,7 +152,7 @@ Public Class Form2
         End If
 
         ' PUT sends the full booking to the booking address with force=1 for confirmed or waiting.
-        ' Canceled sends only the status, to changeStatus.
+        ' Canceled sends only the status, to changeStatus. With no status nothing is sent.
         Select Case statZ
             Case "confirmed", "waiting"
                 Dim bodyx = New With {.comment = TBComm.Text, .country = TBPays.Text, .day = TBDate.Text, .nb_guests = TBCvt.Text, .email = TBMail.Text, .firstname = TBPrenom.Text, .lastname = TBNom.Text, .phone_number = TBTel.Text, .time = TBHeure.Text, .status = statZ}
@@ -167,6 +169,7 @@ Public Class Form2
         End Select
 
 
+        If clientx.BaseUrl Is Nothing Then Exit Sub
         TBReponse.Text += requestx.Method.ToString & vbCrLf
         TBReponse.Text += clientx.BaseUrl.ToString & vbCrLf
         Dim responsex As IRestResponse = clientx.Execute(requestx)

@@ -9,6 +9,10 @@ Public Class Form1Tests
             Dim rows = form.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).ToList()
             Assert.Equal({"7 Hell 2", "8 Styx 4"}, rows.Select(Function(r) $"{r.Cells("Id").Value} {r.Cells("Lastname").Value} {r.Cells("NbGuests").Value}"))
 
+            form.TextBox1.Text = ""
+            form.Button1.PerformClick()
+            Assert.Equal(0, form.DataGridView1.Rows.Cast(Of DataGridViewRow)().Count(Function(r) Not r.IsNewRow))
+
             form.TextBox1.Text = "not json"
             Assert.ThrowsAny(Of Newtonsoft.Json.JsonException)(Sub() form.Button1.PerformClick())
         End Using

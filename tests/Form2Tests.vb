@@ -4,6 +4,9 @@ Public Class Form2Tests
     Public Sub PostCreatesTheBookingAndLogsIt()
         Using api As New Api()
             Dim form2 = Api.OpenForm2(api.OpenForm1())
+            form2.BtPost.PerformClick()
+            Assert.Equal({0, 0}, {api.Stored().Count, form2.TBReponse.TextLength})
+
             form2.TBIdZC.Text = ""
             form2.RBStatutC.Checked = True
             form2.BtPost.PerformClick()
@@ -20,6 +23,8 @@ Public Class Form2Tests
     Public Sub PatchSendsStatusOrTable()
         Using api As New Api()
             Dim form2 = Api.OpenForm2(api.OpenForm1())
+            Api.ClickPastMessages(form2.BtPatch)
+            Assert.Equal(0, form2.TBReponse.TextLength)
             Dim id = api.Post(form2, form2.RBStatutC)("id")
 
             form2.RBStatutR.Checked = True
@@ -41,6 +46,8 @@ Public Class Form2Tests
     Public Sub PutSendsTheBookingOrCancels()
         Using api As New Api()
             Dim form2 = Api.OpenForm2(api.OpenForm1())
+            form2.BtPut.PerformClick()
+            Assert.Equal(0, form2.TBReponse.TextLength)
             Dim id = api.Post(form2, form2.RBStatutR)("id")
 
             form2.TBNom.Text = "Diable"
