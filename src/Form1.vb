@@ -14,13 +14,12 @@ Public Class Form1
     End Sub
 
     Private Sub BtRecup_Click(sender As Object, e As EventArgs) Handles BtRecup.Click
-        Dim H As New System.Net.WebClient
         Dim webRequest As System.Net.HttpWebRequest
         Dim Webresponse As System.Net.HttpWebResponse
         Dim Default_Command As String = "/api/v1/bookings"
         ' Only the first page of at most 100 bookings is requested, so any further bookings for
         ' that day are not fetched.
-        Dim Firts_Filter As String = "?filters[0][field]=reservation_type&filters[0][operator]==&filters[0][value]=reservation&limit=100&page=1&sort[field]=day&sort[order]=asc"
+        Dim First_Filter As String = "?filters[0][field]=reservation_type&filters[0][operator]==&filters[0][value]=reservation&limit=100&page=1&sort[field]=day&sort[order]=asc"
 
         Dim Scnd_Filter As String = "&filters[1][field]=day&filters[1][operator]==&filters[1][value]="
         Dim Scnd_Filter_End As String
@@ -31,12 +30,12 @@ Public Class Form1
         ' All three boxes must be filled; if any is empty, the URL, ID and token all fall back to
         ' the defaults together.
         If txtURL.Text <> "" And txtID.Text <> "" And txtToken.Text <> "" Then
-            webRequest = System.Net.WebRequest.Create(txtURL.Text & Default_Command & Firts_Filter & Scnd_Filter)
+            webRequest = System.Net.WebRequest.Create(txtURL.Text & Default_Command & First_Filter & Scnd_Filter)
             webRequest.Method = "GET"
             webRequest.Headers.Add("auth-token", txtToken.Text)
             webRequest.Headers.Add("restaurantId", txtID.Text)
         Else
-            webRequest = System.Net.WebRequest.Create(URL_ZC & Default_Command & Firts_Filter & Scnd_Filter)
+            webRequest = System.Net.WebRequest.Create(URL_ZC & Default_Command & First_Filter & Scnd_Filter)
             webRequest.Method = "GET"
             webRequest.Headers.Add("auth-token", Token)
             webRequest.Headers.Add("restaurantId", RestId)
@@ -66,7 +65,7 @@ Public Class Form1
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim Jsonstring As String = (TextBox1.Text)
+        Dim Jsonstring As String = TextBox1.Text
         ' This parses whatever the box holds now, including manual edits.
         Dim objStock As Module1.Example = JsonConvert.DeserializeObject(Of Module1.Example)(Jsonstring)
         DataGridView1.DataSource = objStock?.Data
